@@ -44,7 +44,7 @@ Public Class FormLogin
     '--------------------------------------------------------------
     Private Sub lbl_PwFalsch_VisibleChanged(sender As Object, e As EventArgs) Handles lbl_PwFalsch.VisibleChanged
         Try
-            pwFail += 1
+            If lbl_PwFalsch.Visible Then pwFail += 1
             If pwFail = 6 Then
                 DialogResult = System.Windows.Forms.DialogResult.Cancel
                 Me.Close()

@@ -358,7 +358,7 @@ Public Class FormMain
         If e.Button = MouseButtons.Right Then
             ' A right click does not move the current row, so the menu acts on the profile that
             ' was selected before.
-            cms_RightClick.Show(Windows.Forms.Cursor.Position)
+            cms_RightClick.Show(System.Windows.Forms.Cursor.Position)
         End If
     End Sub
 
