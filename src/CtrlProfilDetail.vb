@@ -3,6 +3,18 @@ Imports Microsoft.WindowsAPICodePack.Dialogs
 
 <DefaultBindingProperty("CesProfile")>
 Public Class CtrlProfilDetail
+    Public Sub New()
+        ' Dieser Aufruf ist für den Designer erforderlich.
+        InitializeComponent()
+
+        ' Mono's BindingSource drops a DataMember set before its DataSource and does not follow the
+        ' current item of a parent BindingSource, so the two lists, the same for every profile, are
+        ' bound directly.
+        Dim lists As New Api.CesProfile
+        ProductListBindingSource.DataSource = lists.ProductList
+        DatabaseListBindingSource.DataSource = lists.DatabaseList
+    End Sub
+
     <Browsable(False)>
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
     <Bindable(True)>

@@ -24,8 +24,20 @@ Friend Module Dialogs
         If button IsNot Nothing Then
             CType(button, Button).PerformClick()
         Else
-            owner.Controls.OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).Single(Function(i) i.Name = name).PerformClick()
+            AllControls(owner).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).Single(Function(i) i.Name = name).PerformClick()
         End If
+    End Sub
+
+    Private Function AllControls(owner As Control) As IEnumerable(Of Control)
+        Return owner.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ''' <summary>
+    ''' Shows a form and lets it handle its Shown event, where FormTestProfil runs its test.
+    ''' </summary>
+    Public Sub ShowAndWait(form As Form)
+        form.Show()
+        System.Windows.Forms.Application.DoEvents()
     End Sub
 
     ''' <summary>
@@ -35,6 +47,7 @@ Friend Module Dialogs
         Dim pending As New Queue(Of Action(Of Form))(answers)
         Dim answered As New List(Of String)
         Dim handled As New HashSet(Of Form)
+        Dim unexpected As New List(Of String)
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick,
                 Sub()
@@ -42,12 +55,24 @@ Friend Module Dialogs
                     If dialog Is Nothing Then Return
                     handled.Add(dialog)
                     answered.Add(dialog.Text)
-                    If pending.Count = 0 Then Throw New InvalidOperationException("Unexpected dialog: " & dialog.Text)
-                    pending.Dequeue()(dialog)
+                    If pending.Count > 0 Then
+                        ' Answered from the message queue, not inside the tick: Mono does not tick a
+                        ' timer again while its handler runs, so a dialog opened by the answer would wait.
+                        ' A dialog still open after its answer counts as a new one.
+                        Dim answerDialog = pending.Dequeue()
+                        dialog.BeginInvoke(Sub()
+                                               answerDialog(dialog)
+                                               handled.Remove(dialog)
+                                           End Sub)
+                    Else
+                        unexpected.Add(dialog.Text)
+                        dialog.DialogResult = DialogResult.Cancel
+                    End If
                 End Sub
             timer.Start()
             action()
         End Using
+        Assert.Empty(unexpected)
         Assert.Empty(pending)
         Return answered
     End Function

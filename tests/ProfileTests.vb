@@ -1,0 +1,115 @@
+Public Class ProfileTests
+
+    ''' <summary>
+    ''' A saved Thesauros profile on the SQL Server type, with its report and BAB folders.
+    ''' </summary>
+    Friend Shared Function SavedProfile(Optional product As Products = Products.Thesauros, Optional dbType As DatabaseType = DatabaseType.SqlServer) As CesProfile
+        Dim folder = NewFolder()
+        Dim file As New CesFile(Path.Combine(folder, "atusces.txt")) With {.Password = "Geheim"}
+        Dim profile = file.Profiles.AddNew
+        profile.Name = "Test"
+        profile.ProductId = product
+        profile.DBType = dbType
+        profile.DBName = "ces_" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        profile.DBUser = "sa"
+        profile.DBPassword = "Ces-Admin1"
+        profile.DBServerName = "127.0.0.1"
+        profile.DBPath = folder
+        profile.ReportsPath = folder
+        profile.BabPath = folder
+        profile.CanCreateDB = True
+        file.Save()
+        Return profile
+    End Function
+
+    Friend Shared Function Reload(profile As CesProfile) As CesProfile
+        Return New CesFile(CesFileOf(profile)).Profiles.Single
+    End Function
+
+    Friend Shared Function CesFileOf(profile As CesProfile) As String
+        Return Path.Combine(profile.DBPath, "atusces.txt")
+    End Function
+
+    <Fact>
+    Public Sub CesFileKeepsProfilesAndPassword()
+        Dim saved = SavedProfile()
+        saved.IsDefault = True
+        saved.Status = StatusType.error
+        saved.Save()
+
+        Dim file As New CesFile(CesFileOf(saved))
+        Assert.Equal("Geheim", file.Password)
+        Dim loaded = file.Profiles.Single
+        Assert.Same(file, loaded.CesFile)
+        Assert.False(loaded.IsNew)
+        Assert.False(loaded.HasChanges)
+        For Each name In {"Name", "ProductId", "DBType", "DBName", "DBUser", "DBPassword", "DBServerName", "DBPath", "ReportsPath", "BabPath", "IsDefault", "CanCreateDB", "TrustedConnection", "Status"}
+            Assert.Equal(CallByName(saved, name, CallType.Get), CallByName(loaded, name, CallType.Get))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub MissingCesFileStartsEmpty()
+        Dim file As New CesFile(Path.Combine(NewFolder, "atusces.txt"))
+        Assert.Empty(file.Profiles)
+        Assert.Equal("", file.Password)
+    End Sub
+
+    <Fact>
+    Public Sub EditedProfileIsSavedOnClose()
+        Dim profile = Reload(SavedProfile())
+        Dim form As New FormProfileDetails With {.CesProfile = profile}
+        Run(AddressOf form.Show)
+        Find(Of TextBox)(form, "txt_DBName").Text = "neu"
+        Assert.True(profile.HasChanges)
+
+        Run(AddressOf form.Close, Answer(DialogResult.Yes))
+
+        Assert.Equal(DialogResult.OK, form.DialogResult)
+        Assert.Equal("neu", Reload(profile).DBName)
+    End Sub
+
+    <Fact>
+    Public Sub NewProfileCancelledWithNoIsGone()
+        Dim file As New CesFile(Path.Combine(NewFolder, "atusces.txt"))
+        Dim profile = file.Profiles.AddNew
+        Dim form As New FormProfileDetails With {.CesProfile = profile}
+        form.Show()
+        Assert.Equal(5, Find(Of ComboBox)(form, "cb_Produkt").Items.Count)
+        Assert.Equal(5, Find(Of ComboBox)(form, "cb_DBTyp").Items.Count)
+        Find(Of TextBox)(form, "txt_ProfilName").Text = "Entwurf"
+
+        Run(AddressOf form.Close, Answer(DialogResult.No))
+
+        Assert.Equal(DialogResult.Cancel, form.DialogResult)
+        Assert.Empty(file.Profiles)
+        Assert.Equal("", profile.Name)
+    End Sub
+
+    <Fact>
+    Public Sub CancelEditRestoresTheValuesOfBeginEdit()
+        Dim profile = Reload(SavedProfile())
+        profile.BeginEdit()
+        profile.DBName = "anders"
+        profile.DBType = DatabaseType.MSAccess
+        profile.CancelEdit()
+        Assert.False(profile.HasChanges)
+        Assert.Equal(DatabaseType.SqlServer, profile.DBType)
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionStringFollowsTheDatabaseType()
+        Dim profile = SavedProfile()
+        Assert.Equal($"Driver={{SQL Server}};Server=127.0.0.1;Uid=sa;Pwd=Ces-Admin1;Database={profile.DBName};", profile.ConnectionString)
+        profile.TrustedConnection = True
+        Assert.Contains("Trusted_Connection=Yes;", profile.ConnectionString)
+        Assert.DoesNotContain("Uid=", profile.ConnectionString)
+        profile.DBType = DatabaseType.Anywhere
+        Assert.Contains($"DatabaseFile={Path.Combine(profile.DBPath, profile.DBName & ".db")};", profile.ConnectionString)
+        profile.DBType = DatabaseType.MSAccess
+        Assert.EndsWith(".mdb", profile.GetAnyDBFullPath())
+        profile.DBType = DatabaseType.Topal
+        Assert.Equal("", profile.ConnectionString)
+    End Sub
+
+End Class
