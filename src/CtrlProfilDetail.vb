@@ -431,6 +431,9 @@ Public Class CtrlProfilDetail
     ''' </summary>
     Private Sub Profildetails_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
+            ' Mono's ComboBox drops its bound selection when its handle is created, so the profile's
+            ' values are pushed to the controls again first.
+            BindingSourceCesProfile.ResetBindings(False)
             EnableDisableControls()
 
         Catch ex As Exception

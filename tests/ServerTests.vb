@@ -116,6 +116,36 @@ Public Class ServerTests
     End Sub
 
     <Fact>
+    Public Sub FileBrowseButtonsShowTheirHintFirst()
+        Dim hints As New List(Of String)
+        Dim readHint = Sub(f As Form)
+                           hints.Add(Find(Of TextBox)(f, "txtMessage").Text)
+                           Click(f, "cmdCancel")
+                       End Sub
+        Dim form As New FormCreatDatabase With {.CesProfile = SavedProfile()}
+        Run(AddressOf form.Show)
+        Run(Sub() Click(form, "cmd_DataFile"), readHint)
+        Run(Sub() Click(form, "cmd_LogFile"), readHint)
+        Assert.Contains("[Datenbank Dateiname (.mdf)]", hints(0))
+        Assert.Contains("[Log Dateiname (.ldf)]", hints(1))
+        Assert.Equal("", Find(Of TextBox)(form, "txt_DataFile").Text)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BrowsedDatabaseFolderIsRememberedPerProduct()
+        Dim profile = Reload(SavedProfile(dbType:=DatabaseType.Anywhere))
+        Dim chosen = Directory.CreateDirectory(Path.Combine(profile.DBPath, "Daten")).FullName
+        profile.DBPath = chosen
+        Dim form As New FormProfileDetails With {.CesProfile = profile}
+        Run(AddressOf form.Show)
+        Run(Sub() Click(form, "cmd_DBVerzeichnis"), Answer(DialogResult.OK))
+        Assert.Equal(chosen, Find(Of TextBox)(form, "txt_DBVerzeichnis").Text)
+        Assert.Equal(Path.GetDirectoryName(chosen), HelperFunctions.GetLastSelectedPath(Products.Thesauros, ProductPartner.IxteLix))
+        Run(AddressOf form.Close, Answer(DialogResult.No))
+    End Sub
+
+    <Fact>
     Public Sub MissingAnywhereDatabaseIsCreatedWithDbinit()
         Dim profile = SavedProfile(dbType:=DatabaseType.Anywhere)
         Dim form As New FormTestProfil With {.CesProfile = profile}
