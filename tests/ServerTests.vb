@@ -1,11 +1,10 @@
 Imports System.Data.Odbc
+Imports Ixtelix.Ces.Tests.ProfileTests
 
 ''' <summary>
 ''' The jobs that leave the program: the share tool, the database server (MariaDB standing in for
 ''' SQL Server, admin login sa), the Anywhere tools, the Topal server and the printer.
 ''' </summary>
-Imports Ixtelix.Ces.Tests.ProfileTests
-
 Public Class ServerTests
 
     Private Const AdminPassword As String = "Ces-Admin1"
