@@ -323,6 +323,7 @@ Public Class FormMain
     End Sub
 
     Private Sub tsb_Lizenz_Click(sender As Object, e As EventArgs) Handles tsb_PasswordChange.Click
+        ms_PasswortChange.PerformClick()
     End Sub
 
     Private Sub ms_Drucken_Click(sender As Object, e As EventArgs) Handles ms_Drucken.Click
@@ -351,7 +352,12 @@ Public Class FormMain
     End Sub
 
     Private Sub AktualisierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AktualisierenToolStripMenuItem.Click
-
+        Try
+            ' The file is read anew from the path in the registry; the setter rebinds the grid.
+            CesFile = New Ixtelix.Ces.Api.CesFile(Ixtelix.Ces.Api.CesFile.GetCesPathFromRegistry())
+        Catch ex As Exception
+            MsgBox("Eine Exeption wurde ausgelöst:" & vbCrLf & ex.Message)
+        End Try
     End Sub
 
     Private Sub dgv_Profile_MouseUp(sender As Object, e As MouseEventArgs) Handles dgv_Profile.MouseUp
@@ -363,6 +369,10 @@ Public Class FormMain
     End Sub
 
     Private Sub tmi_ProfilDelete_Click(sender As Object, e As EventArgs) Handles tmi_ProfilDelete.Click
+        tsb_ProfilRemove.PerformClick()
+    End Sub
+
+    Private Sub ms_ProfilLöschen_Click(sender As Object, e As EventArgs) Handles ms_ProfilLöschen.Click
         tsb_ProfilRemove.PerformClick()
     End Sub
 

@@ -87,6 +87,21 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
+    Public Sub RefreshInFormMainShowsProfilesAddedToTheFile()
+        Dim cesPath = CesFileOf(SavedProfile())
+        Assert.True(HelperFunctions.ChangeCesPath(Path.GetDirectoryName(cesPath)))
+        Dim form As New FormMain With {.CesFile = New CesFile(cesPath)}
+        Run(AddressOf form.Show)
+        Dim onDisk As New CesFile(cesPath)
+        onDisk.Profiles.AddNew.Name = "Neu"
+        onDisk.Save()
+
+        form.AktualisierenToolStripMenuItem.PerformClick()
+        Assert.Equal(2, form.dgv_Profile.Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub CancelEditRestoresTheValuesOfBeginEdit()
         Dim profile = Reload(SavedProfile())
         profile.BeginEdit()
