@@ -26,6 +26,20 @@ Public Class CustomerTests
     End Sub
 
     <Fact>
+    Public Sub CustomerFolderChangesOnlyWhenTheDialogIsConfirmed()
+        Dim before = NewFolder(), chosen = NewFolder()
+        HelperFunctions.SetCustomerFile(before)
+        Dim changed = True
+        Run(Sub() changed = HelperFunctions.ChangeCustomerFilePath(chosen), Answer(DialogResult.Cancel))
+        Assert.False(changed)
+        Assert.Equal(Path.Combine(before, "Customers.xml"), HelperFunctions.GetCustomerFile)
+
+        Run(Sub() changed = HelperFunctions.ChangeCustomerFilePath(chosen), Answer(DialogResult.OK))
+        Assert.True(changed)
+        Assert.Equal(Path.Combine(chosen, "Customers.xml"), HelperFunctions.GetCustomerFile)
+    End Sub
+
+    <Fact>
     Public Sub AdminSwitchOnTheCommandLine()
         GlobalSettings.Initialize({"IxtelixCes.exe", "/Admin"})
         Assert.True(GlobalSettings.IsAdmin)

@@ -86,6 +86,59 @@ Public Class ProfileTests
         Assert.Equal("", profile.Name)
     End Sub
 
+    ''' <summary>
+    ''' Picks a value in a list as a user does: the selection is committed, then the list is left.
+    ''' </summary>
+    Private Shared Sub Pick(form As Form, name As String, value As Object)
+        Dim list = Find(Of ComboBox)(form, name)
+        list.SelectedValue = value
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+        form.ValidateChildren()
+    End Sub
+
+    <Fact>
+    Public Sub NewProfileIsSavedOnceNamedAndFilledIn()
+        Dim cesPath = Path.Combine(NewFolder, "atusces.txt")
+        Dim profile = New CesFile(cesPath).Profiles.AddNew
+        Dim form As New FormProfileDetails With {.CesProfile = profile}
+        Run(AddressOf form.Show)
+        Assert.Equal({"Eingabe Fehler"}, Run(Sub() Click(form, "tsb_Speichern"), Answer(DialogResult.OK)))
+        Assert.True(profile.IsNew)
+
+        Find(Of TextBox)(form, "txt_ProfilName").Text = "Neu"
+        Pick(form, "cb_Produkt", Products.Winhose)
+        Pick(form, "cb_DBTyp", DatabaseType.Anywhere)
+        Find(Of TextBox)(form, "txt_DBName").Text = "winhose"
+        Find(Of TextBox)(form, "txt_DBVerzeichnis").Text = Path.GetDirectoryName(cesPath)
+        Run(Sub() Click(form, "tsb_Speichern"), Answer(DialogResult.OK))
+        form.Close()
+
+        Assert.False(profile.IsNew)
+        Dim saved = New CesFile(cesPath).Profiles.Single
+        Assert.Equal("Neu", saved.Name)
+        Assert.Equal(Products.Winhose, saved.ProductId)
+        Assert.Equal(DatabaseType.Anywhere, saved.DBType)
+    End Sub
+
+    <Fact>
+    Public Sub CopiedProfileIsSavedWithTheSourcesDatabase()
+        Dim source = SavedProfile()
+        Dim form As New FormMain With {.CesFile = New CesFile(CesFileOf(source))}
+        Run(AddressOf form.Show)
+        Run(AddressOf form.ms_ProfilKopieren.PerformClick,
+            Sub(f)
+                Find(Of TextBox)(f, "txt_ProfilName").Text = "Kopie"
+                Click(f, "tsb_Schliessen")
+            End Sub,
+            Answer(DialogResult.Yes))
+        form.Close()
+
+        Dim copy = New CesFile(CesFileOf(source)).Profiles.Single(Function(p) p.Name = "Kopie")
+        For Each name In {"ProductId", "DBType", "DBName", "DBUser", "DBPassword", "DBServerName", "DBPath", "ReportsPath", "BabPath", "CanCreateDB"}
+            Assert.Equal(CallByName(source, name, CallType.Get), CallByName(copy, name, CallType.Get))
+        Next
+    End Sub
+
     <Fact>
     Public Sub RefreshInFormMainShowsProfilesAddedToTheFile()
         Dim cesPath = CesFileOf(SavedProfile())
