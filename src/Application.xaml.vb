@@ -29,7 +29,10 @@ Partial Public Class Application
         Try
             Dim vm As MainWindowViewModel
             If GlobalSettings.IsAdmin Then
-                If Not HelperFunctions.CheckCustomerFilePath() Then Shutdown(1)
+                If Not HelperFunctions.CheckCustomerFilePath() Then
+                    Shutdown(1)
+                    Exit Sub
+                End If
                 Dim customerFile = HelperFunctions.GetCustomerFile
                 vm = New MainWindowViewModel(customerFile)
             Else

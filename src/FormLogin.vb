@@ -22,7 +22,7 @@ Public Class FormLogin
             If CesFile Is Nothing Then Throw New InvalidOperationException("Es wurde kein Ces-File angegeben.")
             lbl_PwFalsch.Visible = False
 
-            If String.Equals(txt_Passwort.Text, CesFile.Password, StringComparison.InvariantCultureIgnoreCase) Then
+            If String.Equals(txt_Passwort.Text, CesFile.Password, StringComparison.Ordinal) Then
                 ' Login gegeben
                 DialogResult = System.Windows.Forms.DialogResult.OK
                 Me.Close()

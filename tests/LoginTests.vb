@@ -15,10 +15,10 @@ Public Class LoginTests
     <Fact>
     Public Sub RightPasswordLogsIn_WrongOneIsRefused()
         Dim form = ShowLogin("Geheim")
-        TryLogin(form, "falsch")
+        TryLogin(form, "geheim")
         Assert.True(Find(Of Label)(form, "lbl_PwFalsch").Visible)
         Assert.False(form.IsDisposed)
-        TryLogin(form, "geheim")
+        TryLogin(form, "Geheim")
         Assert.Equal(DialogResult.OK, form.DialogResult)
         Assert.True(form.IsDisposed)
     End Sub
