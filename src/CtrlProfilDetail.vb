@@ -263,31 +263,6 @@ Public Class CtrlProfilDetail
                             txt_BABVerzeichnis.Visible = False
                             cmd_BABVerzeichnis.Visible = False
                             lbl_BABVerzeichnis.Visible = False
-
-                            'Für Topal
-                            If myDBTypeList = Api.DatabaseType.Topal Then
-                                lbl_DBName.Visible = False
-                                txt_DBName.Visible = False
-                                cbx_DBErstellen.Visible = False
-                                lbl_DBLogin.Visible = False
-                                txt_DBLogin.Visible = False
-                                cbx_TrustedConnection.Visible = False
-                                lbl_DBPasswort.Visible = False
-                                txt_DBPasswort.Visible = False
-                                lbl_DBServerName.Text = "Topal Server Name"
-
-                            Else
-                                lbl_DBName.Visible = True
-                                txt_DBName.Visible = True
-                                cbx_DBErstellen.Visible = True
-                                lbl_DBLogin.Visible = True
-                                txt_DBLogin.Visible = True
-                                cbx_TrustedConnection.Visible = True
-                                lbl_DBPasswort.Visible = True
-                                txt_DBPasswort.Visible = True
-                                lbl_DBServerName.Text = "DB Server Name"
-
-                            End If
                         Else
                             lbl_RPTVerzeichnis.Visible = True
                             txt_RPTVerzeichnis.Visible = True
@@ -303,6 +278,31 @@ Public Class CtrlProfilDetail
                                 cmd_BABVerzeichnis.Visible = False
                                 lbl_BABVerzeichnis.Visible = False
                             End If
+                        End If
+
+                        'Für Topal (nur Winhose)
+                        If myProductList = Api.Products.Winhose AndAlso myDBTypeList = Api.DatabaseType.Topal Then
+                            lbl_DBName.Visible = False
+                            txt_DBName.Visible = False
+                            cbx_DBErstellen.Visible = False
+                            lbl_DBLogin.Visible = False
+                            txt_DBLogin.Visible = False
+                            cbx_TrustedConnection.Visible = False
+                            lbl_DBPasswort.Visible = False
+                            txt_DBPasswort.Visible = False
+                            lbl_DBServerName.Text = "Topal Server Name"
+
+                        Else
+                            lbl_DBName.Visible = True
+                            txt_DBName.Visible = True
+                            cbx_DBErstellen.Visible = True
+                            lbl_DBLogin.Visible = True
+                            txt_DBLogin.Visible = True
+                            cbx_TrustedConnection.Visible = True
+                            lbl_DBPasswort.Visible = True
+                            txt_DBPasswort.Visible = True
+                            lbl_DBServerName.Text = "DB Server Name"
+
                         End If
 
                     End If
@@ -327,21 +327,22 @@ Public Class CtrlProfilDetail
     ''' Ziel: </remarks>
     Private Function OpenFolderBrowser(title As String, initDir As String) As String
         Try
-            Dim dlg As New CommonOpenFileDialog
-            dlg.Title = title
-            dlg.EnsureFileExists = False
-            dlg.EnsurePathExists = True
+            Using dlg As New CommonOpenFileDialog
+                dlg.Title = title
+                dlg.EnsureFileExists = False
+                dlg.EnsurePathExists = True
 
-            dlg.IsFolderPicker = True
-            dlg.InitialDirectory = initDir
+                dlg.IsFolderPicker = True
+                dlg.InitialDirectory = initDir
 
-            ' Passing the form's handle makes the dialog modal to the window holding this control.
-            If dlg.ShowDialog(Me.FindForm.Handle) = CommonFileDialogResult.Ok Then
-                Return dlg.FileName
-            Else
-                ' Callers test for Nothing or blank, so a cancel leaves the field unchanged.
-                Return Nothing 'Abgebrochen
-            End If
+                ' Passing the form's handle makes the dialog modal to the window holding this control.
+                If dlg.ShowDialog(Me.FindForm.Handle) = CommonFileDialogResult.Ok Then
+                    Return dlg.FileName
+                Else
+                    ' Callers test for Nothing or blank, so a cancel leaves the field unchanged.
+                    Return Nothing 'Abgebrochen
+                End If
+            End Using
         Catch ex As Exception
             MsgBox("Eine Exeption wurde ausgelöst:" & vbNewLine & ex.Message)
             Return Nothing

@@ -32,9 +32,9 @@ Public Class FormProfileDetails
             If Me.CtrlProfilDetail.ValidateData = False Then Return
 
             CesProfile.EndEdit()
-            CesProfile.CesFile.Profiles.AcceptChanges()
 
             CesProfile.CesFile.Save()
+            CesProfile.CesFile.Profiles.AcceptChanges()
 
             MessageBox.Show("Das Profil wurde gespeichert.", My.Resources.QustionSaveDataTitle,
                             MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
@@ -84,8 +84,8 @@ Public Class FormProfileDetails
                 Case DialogResult.Yes
                     If Me.CtrlProfilDetail.ValidateData Then
                         CesProfile.EndEdit()
-                        CesProfile.CesFile.Profiles.AcceptChanges()
                         Me.CesProfile.CesFile.Save()
+                        CesProfile.CesFile.Profiles.AcceptChanges()
                         DialogResult = DialogResult.OK
                         Return True
                     Else
@@ -102,7 +102,8 @@ Public Class FormProfileDetails
     End Function
 
     ''' <summary>
-    ''' Closing is cancelled whenever TrySave returns False, such as on Cancel or invalid data.
+    ''' Closing is cancelled whenever TrySave returns False, such as on Cancel or invalid data, or
+    ''' when saving fails.
     ''' </summary>
     Private Sub FormProfilDetail_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
@@ -113,6 +114,7 @@ Public Class FormProfileDetails
             End If
         Catch ex As Exception
             MsgBox("Eine Exeption wurde ausgelöst:Form Schliessen:" & vbNewLine & ex.Message)
+            e.Cancel = True
         End Try
     End Sub
 

@@ -63,6 +63,16 @@ Public Class ProfileTests
         Find(Of TextBox)(form, "txt_DBName").Text = "neu"
         Assert.True(profile.HasChanges)
 
+        ' A save that fails keeps the form open and the changes unsaved.
+        Dim cesPath = CesFileOf(profile)
+        File.Move(cesPath, cesPath & ".bak")
+        Directory.CreateDirectory(cesPath)
+        Run(AddressOf form.Close, Answer(DialogResult.Yes), Answer(DialogResult.OK))
+        Assert.True(form.Visible)
+        Assert.True(profile.HasChanges)
+        Directory.Delete(cesPath)
+        File.Move(cesPath & ".bak", cesPath)
+
         Run(AddressOf form.Close, Answer(DialogResult.Yes))
 
         Assert.Equal(DialogResult.OK, form.DialogResult)
@@ -118,6 +128,23 @@ Public Class ProfileTests
         Assert.Equal("Neu", saved.Name)
         Assert.Equal(Products.Winhose, saved.ProductId)
         Assert.Equal(DatabaseType.Anywhere, saved.DBType)
+    End Sub
+
+    <Fact>
+    Public Sub WinhoseTopalHidesTheDatabaseFieldsOnlyForWinhose()
+        Dim profile = New CesFile(Path.Combine(NewFolder, "atusces.txt")).Profiles.AddNew
+        Dim form As New FormProfileDetails With {.CesProfile = profile}
+        Run(AddressOf form.Show)
+        Pick(form, "cb_Produkt", Products.Winhose)
+        Pick(form, "cb_DBTyp", DatabaseType.Topal)
+        Assert.False(Find(Of TextBox)(form, "txt_DBName").Visible)
+        Assert.Equal("Topal Server Name", Find(Of Label)(form, "lbl_DBServerName").Text)
+
+        Pick(form, "cb_Produkt", Products.Thesauros)
+        Assert.True(Find(Of TextBox)(form, "txt_DBName").Visible)
+        Assert.True(Find(Of TextBox)(form, "txt_DBPasswort").Visible)
+        Assert.Equal("DB Server Name", Find(Of Label)(form, "lbl_DBServerName").Text)
+        Run(AddressOf form.Close, Answer(DialogResult.No))
     End Sub
 
     <Fact>
