@@ -292,8 +292,8 @@ Public Class FormMain
             Dim cesprofile = DirectCast(CesProfilesBindingSource.Current, CesProfile)
             If cesprofile Is Nothing Then Return
             ' The copy already belongs to the list before the dialog opens. OpenFormCopy removes
-            ' it again on Cancel. Name is not copied, while IsDefault is, so the copy starts with
-            ' the source's default flag.
+            ' it again on Cancel. Name is not copied, and the copy starts as no default, since a
+            ' product keeps one default.
             Dim cesCopyed As CesProfile = CesFile.Profiles.AddNew()
 
             cesCopyed.ProductId = cesprofile.ProductId
@@ -305,7 +305,7 @@ Public Class FormMain
             cesCopyed.DBPath = cesprofile.DBPath
             cesCopyed.ReportsPath = cesprofile.ReportsPath
             cesCopyed.BabPath = cesprofile.BabPath
-            cesCopyed.IsDefault = cesprofile.IsDefault
+            cesCopyed.IsDefault = False
             cesCopyed.CanCreateDB = cesprofile.CanCreateDB
             cesCopyed.TrustedConnection = cesprofile.TrustedConnection
 

@@ -452,7 +452,7 @@ Public Class MainWindowViewModel
             newCesProfile.DBPath = SelectedProfile.DBPath
             newCesProfile.ReportsPath = SelectedProfile.ReportsPath
             newCesProfile.BabPath = SelectedProfile.BabPath
-            newCesProfile.IsDefault = SelectedProfile.IsDefault
+            newCesProfile.IsDefault = False
             newCesProfile.CanCreateDB = SelectedProfile.CanCreateDB
             newCesProfile.TrustedConnection = SelectedProfile.TrustedConnection
             _cesFile.Save()

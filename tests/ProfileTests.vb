@@ -150,6 +150,8 @@ Public Class ProfileTests
     <Fact>
     Public Sub CopiedProfileIsSavedWithTheSourcesDatabase()
         Dim source = SavedProfile()
+        source.IsDefault = True
+        source.Save()
         Dim form As New FormMain With {.CesFile = New CesFile(CesFileOf(source))}
         Run(AddressOf form.Show)
         Run(AddressOf form.ms_ProfilKopieren.PerformClick,
@@ -164,6 +166,7 @@ Public Class ProfileTests
         For Each name In {"ProductId", "DBType", "DBName", "DBUser", "DBPassword", "DBServerName", "DBPath", "ReportsPath", "BabPath", "CanCreateDB"}
             Assert.Equal(CallByName(source, name, CallType.Get), CallByName(copy, name, CallType.Get))
         Next
+        Assert.False(copy.IsDefault)
     End Sub
 
     <Fact>
