@@ -197,8 +197,8 @@ Public Class FormMain
 
     Private Sub tsb_Drucken_Click(sender As Object, e As EventArgs) Handles tsb_Print.Click
         Try
-            MessageBox.Show("Die Profileliste wurde gedruckt.", "Drucken", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             PrintDocument.Print()
+            MessageBox.Show("Die Profileliste wurde gedruckt.", "Drucken", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 
         Catch ex As Exception
             MsgBox("Eine Exeption wurde ausgelöst:" & vbCrLf & ex.Message)
@@ -282,6 +282,7 @@ Public Class FormMain
         Catch ex As Exception
             MsgBox("Eine Exeption wurde ausgelöst:" & vbCrLf & ex.Message)
         End Try
+        bmp.Dispose()
 
     End Sub
 
@@ -327,8 +328,12 @@ Public Class FormMain
     End Sub
 
     Private Sub ms_Drucken_Click(sender As Object, e As EventArgs) Handles ms_Drucken.Click
-        MessageBox.Show("Die Profileliste wurde gedruckt.", "Drucken", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
-        PrintDocument.Print()
+        Try
+            PrintDocument.Print()
+            MessageBox.Show("Die Profileliste wurde gedruckt.", "Drucken", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        Catch ex As Exception
+            MsgBox("Eine Exeption wurde ausgelöst:" & vbCrLf & ex.Message)
+        End Try
 
     End Sub
 
@@ -339,6 +344,7 @@ Public Class FormMain
         Catch ex As Exception
             MsgBox("Eine Exeption wurde ausgelöst:" & vbCrLf & ex.Message)
         End Try
+        frmpass.Dispose()
 
     End Sub
 
@@ -349,6 +355,7 @@ Public Class FormMain
         Catch ex As Exception
             MsgBox("Eine Exeption wurde ausgelöst:" & vbCrLf & ex.Message)
         End Try
+        FrmPath.Dispose()
     End Sub
 
     Private Sub AktualisierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AktualisierenToolStripMenuItem.Click

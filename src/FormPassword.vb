@@ -22,9 +22,9 @@ Public Class FormPassword
                 ' empty password.
                 If txt_Passwort.Text IsNot Nothing Then
                     cesfile.Password = txt_Passwort.Text
+                    cesfile.Save()
                     MessageBox.Show("Das Passwort wurde gespeichert.", "Speichern", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 End If
-                cesfile.Save()
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
             Else

@@ -19,9 +19,14 @@ Public Class FormPathChange
         End If
         ' The folder is created before the same-path check and before ChangeCesPath, so it stays
         ' on disk even if the change is refused or fails.
-        If Not Directory.Exists(newPath) Then
-            Directory.CreateDirectory(newPath)
-        End If
+        Try
+            If Not Directory.Exists(newPath) Then
+                Directory.CreateDirectory(newPath)
+            End If
+        Catch ex As Exception
+            MsgBox("Eine Exeption wurde ausgelöst:" & vbCrLf & ex.Message)
+            Exit Sub
+        End Try
         ' Trailing separators are not normalized, so C:\x and C:\x\ count as different paths.
         If (newPath.Equals(txt_Pfad.Text, StringComparison.OrdinalIgnoreCase)) Then
             MessageBox.Show("Es wurde der gleiche Pfad angegeben.", "Gleicher Pfad", MessageBoxButtons.OK, MessageBoxIcon.Information)

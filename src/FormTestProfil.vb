@@ -166,12 +166,17 @@ Public Class FormTestProfil
         Catch ex As Exception
             MsgBox("Eine Exeption wurde ausgelöst:" & vbNewLine & ex.Message)
         End Try
+        bmp.Dispose()
 
 
     End Sub
 
     Private Sub tsb_Print_Click(sender As Object, e As EventArgs) Handles tsb_Print.Click
-        PrintDocument1.Print()
+        Try
+            PrintDocument1.Print()
+        Catch ex As Exception
+            MsgBox("Eine Exeption wurde ausgelöst:" & vbNewLine & ex.Message)
+        End Try
     End Sub
 
 #End Region

@@ -171,6 +171,7 @@ Module HelperFunctions
         startProcess.WaitForExit()
 
         Dim exitCode As Integer = startProcess.ExitCode
+        startProcess.Dispose()
 
         If exitCode = 0 Then Return True
         MessageBox.Show(CreateExitMsg(exitCode), "Fehler beim erstellen der Freigabe", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -203,6 +204,7 @@ Module HelperFunctions
         startProcess.WaitForExit()
 
         Dim exitCode As Integer = startProcess.ExitCode
+        startProcess.Dispose()
 
         If exitCode = 0 Then Return True
         If exitCode = 1 Then Return False
@@ -233,6 +235,7 @@ Module HelperFunctions
         startProcess.WaitForExit()
 
         Dim exitCode As Integer = startProcess.ExitCode
+        startProcess.Dispose()
 
         If exitCode = 0 Then Return True
 
@@ -262,6 +265,7 @@ Module HelperFunctions
         startProcess.WaitForExit()
 
         Dim exitCode As Integer = startProcess.ExitCode
+        startProcess.Dispose()
 
         If exitCode = 0 Then Return True
 
