@@ -1,5 +1,4 @@
 Imports Ixtelix.Utilities
-Imports Ixtelix.Utilities.Common
 
 Imports Ixtelix.Ces.Api
 

@@ -5,7 +5,6 @@ Imports System.Windows.Input
 Imports System.Windows.Interop
 Imports System.Windows.Forms.Integration
 Imports Ixtelix.Ces.Api
-Imports Ixtelix.WindowsFunctions
 
 Public Class MainWindowViewModel
     Implements INotifyPropertyChanged
