@@ -149,8 +149,8 @@ Public Class FormMain
 
 #End Region
 
-#Region "Ebents"
-    Private Sub ProfilMask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+#Region "Events"
+    Private Sub FormMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' If CesFile was not assigned before the form loads, this access throws and only the
             ' message box is shown.
@@ -322,7 +322,7 @@ Public Class FormMain
         MessageBox.Show("Wird noch implementiert.", "Hilfe", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
     End Sub
 
-    Private Sub tsb_Lizenz_Click(sender As Object, e As EventArgs) Handles tsb_PasswordChange.Click
+    Private Sub tsb_PasswordChange_Click(sender As Object, e As EventArgs) Handles tsb_PasswordChange.Click
         ms_PasswortChange.PerformClick()
     End Sub
 

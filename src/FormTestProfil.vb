@@ -44,7 +44,7 @@ Public Class FormTestProfil
 
 #Region "Events"
 
-    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles tsb_Close.Click
+    Private Sub tsb_Close_Click(sender As Object, e As EventArgs) Handles tsb_Close.Click
         ' Closing via the toolbar returns Ignore, never OK or Cancel.
         DialogResult = DialogResult.Ignore
         Close()
