@@ -37,11 +37,11 @@ Partial Class FormMain
         Me.ms_PasswortChange = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.ms_Beenden = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ms_Sprache = New System.Windows.Forms.ToolStripMenuItem()
         Me.ms_Deutsch = New System.Windows.Forms.ToolStripMenuItem()
-        Me.DeutschToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ms_Französisch = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ms_Fenster = New System.Windows.Forms.ToolStripMenuItem()
         Me.ms_Aktualisieren = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AktualisierenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.toolStrip = New System.Windows.Forms.ToolStrip()
         Me.tsb_NewProfil = New System.Windows.Forms.ToolStripButton()
         Me.tsb_ProfilDetails = New System.Windows.Forms.ToolStripButton()
@@ -82,7 +82,7 @@ Partial Class FormMain
         'ms_ProfilMenu
         '
         Me.ms_ProfilMenu.BackColor = System.Drawing.Color.Transparent
-        Me.ms_ProfilMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ProfileToolStripMenuItem, Me.ms_Deutsch, Me.ms_Aktualisieren})
+        Me.ms_ProfilMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ProfileToolStripMenuItem, Me.ms_Sprache, Me.ms_Fenster})
         Me.ms_ProfilMenu.Location = New System.Drawing.Point(0, 0)
         Me.ms_ProfilMenu.Name = "ms_ProfilMenu"
         Me.ms_ProfilMenu.Size = New System.Drawing.Size(989, 24)
@@ -165,18 +165,18 @@ Partial Class FormMain
         Me.ms_Beenden.Size = New System.Drawing.Size(174, 22)
         Me.ms_Beenden.Text = "Beenden"
         '
+        'ms_Sprache
+        '
+        Me.ms_Sprache.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ms_Deutsch, Me.ms_Französisch})
+        Me.ms_Sprache.Name = "ms_Sprache"
+        Me.ms_Sprache.Size = New System.Drawing.Size(61, 20)
+        Me.ms_Sprache.Text = "Sprache"
+        '
         'ms_Deutsch
         '
-        Me.ms_Deutsch.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DeutschToolStripMenuItem, Me.ms_Französisch})
         Me.ms_Deutsch.Name = "ms_Deutsch"
-        Me.ms_Deutsch.Size = New System.Drawing.Size(61, 20)
-        Me.ms_Deutsch.Text = "Sprache"
-        '
-        'DeutschToolStripMenuItem
-        '
-        Me.DeutschToolStripMenuItem.Name = "DeutschToolStripMenuItem"
-        Me.DeutschToolStripMenuItem.Size = New System.Drawing.Size(117, 22)
-        Me.DeutschToolStripMenuItem.Text = "Deutsch"
+        Me.ms_Deutsch.Size = New System.Drawing.Size(117, 22)
+        Me.ms_Deutsch.Text = "Deutsch"
         '
         'ms_Französisch
         '
@@ -184,18 +184,18 @@ Partial Class FormMain
         Me.ms_Französisch.Size = New System.Drawing.Size(117, 22)
         Me.ms_Französisch.Text = "Français"
         '
+        'ms_Fenster
+        '
+        Me.ms_Fenster.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ms_Aktualisieren})
+        Me.ms_Fenster.Name = "ms_Fenster"
+        Me.ms_Fenster.Size = New System.Drawing.Size(57, 20)
+        Me.ms_Fenster.Text = "Fenster"
+        '
         'ms_Aktualisieren
         '
-        Me.ms_Aktualisieren.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AktualisierenToolStripMenuItem})
         Me.ms_Aktualisieren.Name = "ms_Aktualisieren"
-        Me.ms_Aktualisieren.Size = New System.Drawing.Size(57, 20)
-        Me.ms_Aktualisieren.Text = "Fenster"
-        '
-        'AktualisierenToolStripMenuItem
-        '
-        Me.AktualisierenToolStripMenuItem.Name = "AktualisierenToolStripMenuItem"
-        Me.AktualisierenToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
-        Me.AktualisierenToolStripMenuItem.Text = "Aktualisieren"
+        Me.ms_Aktualisieren.Size = New System.Drawing.Size(142, 22)
+        Me.ms_Aktualisieren.Text = "Aktualisieren"
         '
         'toolStrip
         '
@@ -483,8 +483,8 @@ Partial Class FormMain
     Friend WithEvents ms_PasswortChange As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
     Friend WithEvents ms_Beenden As ToolStripMenuItem
-    Friend WithEvents ms_Deutsch As ToolStripMenuItem
-    Friend WithEvents ms_Aktualisieren As ToolStripMenuItem
+    Friend WithEvents ms_Sprache As ToolStripMenuItem
+    Friend WithEvents ms_Fenster As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
     Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
     Friend WithEvents tsb_NewProfil As ToolStripButton
@@ -495,9 +495,9 @@ Partial Class FormMain
     Friend WithEvents tsb_Help As ToolStripButton
     Friend WithEvents tsb_Close As ToolStripButton
     Friend WithEvents dgv_Profile As DataGridView
-    Friend WithEvents DeutschToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ms_Deutsch As ToolStripMenuItem
     Friend WithEvents ms_Französisch As ToolStripMenuItem
-    Friend WithEvents AktualisierenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ms_Aktualisieren As ToolStripMenuItem
     Friend WithEvents CesProfilesBindingSource As BindingSource
     Friend WithEvents DataGridViewTextBoxColumn1 As DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn2 As DataGridViewTextBoxColumn

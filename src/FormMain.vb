@@ -357,7 +357,7 @@ Public Class FormMain
         FrmPath.Dispose()
     End Sub
 
-    Private Sub AktualisierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AktualisierenToolStripMenuItem.Click
+    Private Sub ms_Aktualisieren_Click(sender As Object, e As EventArgs) Handles ms_Aktualisieren.Click
         Try
             ' The file is read anew from the path in the registry; the setter rebinds the grid.
             CesFile = New Ixtelix.Ces.Api.CesFile(Ixtelix.Ces.Api.CesFile.GetCesPathFromRegistry())

@@ -179,7 +179,7 @@ Public Class ProfileTests
         onDisk.Profiles.AddNew.Name = "Neu"
         onDisk.Save()
 
-        form.AktualisierenToolStripMenuItem.PerformClick()
+        form.ms_Aktualisieren.PerformClick()
         Assert.Equal(2, form.dgv_Profile.Rows.Count)
         form.Close()
     End Sub
