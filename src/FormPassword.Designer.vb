@@ -31,7 +31,7 @@ Partial Class FormPassword
         Me.txt_Passwort = New System.Windows.Forms.TextBox()
         Me.FormStateSaver1 = New Ixtelix.Utilities.PositionSaver.FormStateSaver()
         Me.txt_activePw = New System.Windows.Forms.TextBox()
-        Me.Passwort = New System.Windows.Forms.Label()
+        Me.lbl_activePw = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
         'cmd_Save
@@ -66,10 +66,10 @@ Partial Class FormPassword
         resources.ApplyResources(Me.txt_activePw, "txt_activePw")
         Me.txt_activePw.Name = "txt_activePw"
         '
-        'Passwort
+        'lbl_activePw
         '
-        resources.ApplyResources(Me.Passwort, "Passwort")
-        Me.Passwort.Name = "Passwort"
+        resources.ApplyResources(Me.lbl_activePw, "lbl_activePw")
+        Me.lbl_activePw.Name = "lbl_activePw"
         '
         'FormPassword
         '
@@ -77,7 +77,7 @@ Partial Class FormPassword
         resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.Controls.Add(Me.Passwort)
+        Me.Controls.Add(Me.lbl_activePw)
         Me.Controls.Add(Me.txt_activePw)
         Me.Controls.Add(Me.lbl_Passwort)
         Me.Controls.Add(Me.txt_Passwort)
@@ -94,6 +94,6 @@ Partial Class FormPassword
     Friend WithEvents lbl_Passwort As Label
     Friend WithEvents txt_Passwort As TextBox
     Friend WithEvents FormStateSaver1 As Utilities.PositionSaver.FormStateSaver
-    Friend WithEvents Passwort As Label
+    Friend WithEvents lbl_activePw As Label
     Friend WithEvents txt_activePw As TextBox
 End Class

@@ -5,12 +5,12 @@ Public Class FormPassword
 
     Public cesfile As CesFile
 
-    Sub New(ByVal cesProfil As CesFile)
+    Sub New(ByVal cesFile As CesFile)
 
         ' Dieser Aufruf ist für den Designer erforderlich.
         Me.InitializeComponent()
         Me.Icon = My.Resources.Ces
-        Me.cesfile = cesProfil
+        Me.cesfile = cesFile
 
     End Sub
     Private Sub cmd_Save_Click(sender As Object, e As EventArgs) Handles cmd_Save.Click
