@@ -191,7 +191,7 @@ Public Class CtrlProfilDetail
         'Datenbankverzeichnisse ausblenden und deaktivieren
         cbx_DBErstellen.Enabled = False
         ' Only Enabled is reset here. Visible values carry over from the previous call unless a
-        ' branch below sets them, and with no product or type selected, or product value 0,
+        ' branch below sets them, and with no product or type selected, or Products.None,
         ' everything stays disabled.
         cbx_VorgabeProfil.Enabled = False
         cbx_TrustedConnection.Enabled = False
@@ -211,14 +211,14 @@ Public Class CtrlProfilDetail
             If cb_DBTyp.SelectedValue IsNot Nothing Then
                 ' SelectedValue is the Value member of the selected list entry and is converted
                 ' implicitly to the enum.
-                Dim myProductList As Api.Products = cb_Produkt.SelectedValue
-                Dim myDBTypeList As Api.DatabaseType = cb_DBTyp.SelectedValue
+                Dim product As Api.Products = cb_Produkt.SelectedValue
+                Dim dbType As Api.DatabaseType = cb_DBTyp.SelectedValue
 
                 Try
-                    If Not myProductList = 0 Then
+                    If Not product = Api.Products.None Then
 
                         'DBArt prüfen
-                        If myDBTypeList = 1 Then
+                        If dbType = Api.DatabaseType.Anywhere Then
                             lbl_DBVerzeichnis.Visible = True
                             txt_DBVerzeichnis.Visible = True
                             cmd_DBVerzeichnis.Visible = True
@@ -252,7 +252,7 @@ Public Class CtrlProfilDetail
                         cmd_BABVerzeichnis.Enabled = True
 
                         'Für Winhose
-                        If myProductList = Api.Products.Winhose Then
+                        If product = Api.Products.Winhose Then
                             cbx_DBErstellen.Enabled = False
                             cbx_VorgabeProfil.Enabled = False
 
@@ -269,7 +269,7 @@ Public Class CtrlProfilDetail
                             cmd_RPTVerzeichnis.Visible = True
 
                             ' Thesauros is the only product that shows the BAB folder.
-                            If myProductList = Api.Products.Thesauros Then
+                            If product = Api.Products.Thesauros Then
                                 txt_BABVerzeichnis.Visible = True
                                 cmd_BABVerzeichnis.Visible = True
                                 lbl_BABVerzeichnis.Visible = True
@@ -281,7 +281,7 @@ Public Class CtrlProfilDetail
                         End If
 
                         'Für Topal (nur Winhose)
-                        If myProductList = Api.Products.Winhose AndAlso myDBTypeList = Api.DatabaseType.Topal Then
+                        If product = Api.Products.Winhose AndAlso dbType = Api.DatabaseType.Topal Then
                             lbl_DBName.Visible = False
                             txt_DBName.Visible = False
                             cbx_DBErstellen.Visible = False
