@@ -124,13 +124,12 @@ Public Class FormMain
             Try
 
                 Dim selIndex = GetSelectedIndex(dgv_Profile)
-                Dim tempcesprofil = cesprofil
 
                 SelectRow(dgv_Profile, dgv_Profile.Rows.Count - 1)
 
-                CesProfileDetail.CtrlProfilDetail.CesProfile = tempcesprofil
+                CesProfileDetail.CtrlProfilDetail.CesProfile = cesprofil
                 If CesProfileDetail.ShowDialog(Me) = DialogResult.Cancel Then
-                    CesProfilesBindingSource.Remove(tempcesprofil)
+                    CesProfilesBindingSource.Remove(cesprofil)
 
                     CesFile.Save()
                     SelectRow(dgv_Profile, selIndex)

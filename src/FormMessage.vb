@@ -9,7 +9,6 @@ Public Class FormMessage
         Me.Icon = My.Resources.Ces
     End Sub
 
-    Private _mesageNr As Integer
     Private Sub FormMessage_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub

@@ -154,7 +154,6 @@ Module HelperFunctions
         Dim shareToolName As String = Path.GetDirectoryName(Diagnostics.Process.GetCurrentProcess.MainModule.FileName)
         shareToolName = Path.Combine(shareToolName, "FolderShare.exe")
 
-        Dim process As New Diagnostics.Process
         Dim processStartInfo As New Diagnostics.ProcessStartInfo
         With processStartInfo
             .UseShellExecute = True
@@ -189,7 +188,6 @@ Module HelperFunctions
         Dim shareToolName As String = Path.GetDirectoryName(Diagnostics.Process.GetCurrentProcess.MainModule.FileName)
         shareToolName = Path.Combine(shareToolName, "FolderShare.exe")
 
-        Dim process As New Diagnostics.Process
         Dim processStartInfo As New Diagnostics.ProcessStartInfo
         With processStartInfo
             .UseShellExecute = True
@@ -220,7 +218,6 @@ Module HelperFunctions
         Dim shareToolName As String = Path.GetDirectoryName(Diagnostics.Process.GetCurrentProcess.MainModule.FileName)
         shareToolName = Path.Combine(shareToolName, "FolderShare.exe")
 
-        Dim process As New Diagnostics.Process
         Dim processStartInfo As New Diagnostics.ProcessStartInfo
         With processStartInfo
             .UseShellExecute = True
@@ -250,7 +247,6 @@ Module HelperFunctions
         Dim shareToolName As String = Path.GetDirectoryName(Diagnostics.Process.GetCurrentProcess.MainModule.FileName)
         shareToolName = Path.Combine(shareToolName, "FolderShare.exe")
 
-        Dim process As New Diagnostics.Process
         Dim processStartInfo As New Diagnostics.ProcessStartInfo
         With processStartInfo
             .UseShellExecute = True
