@@ -93,8 +93,8 @@ Public Class FormTestProfil
                     CesProfile.TestLogs.Add(New TestLog With {.Status = StatusType.ok, .Text = "Verbindung erfolgreich", .Message = "Verbindung zur Datenbank konnte erfolgreich hergestellt werden."})
                     CesProfile.Status = StatusType.ok
                     CesProfile.Save()
-                Catch ecx As OdbcException
-                    CesProfile.TestLogs.Add(New TestLog With {.Status = StatusType.error, .Text = "Verbindung fehlgeschlagen", .Message = "Error: " & ecx.Message})
+                Catch ex As OdbcException
+                    CesProfile.TestLogs.Add(New TestLog With {.Status = StatusType.error, .Text = "Verbindung fehlgeschlagen", .Message = "Error: " & ex.Message})
                     CesProfile.Status = StatusType.error
                     CesProfile.Save()
                     ' An Anywhere database is offered for creation only if its file is missing;
@@ -132,9 +132,9 @@ Public Class FormTestProfil
                     End If
                 Else
 
-                    Using templatesCreatDatabase As New FormCreatDatabase
-                        templatesCreatDatabase.CesProfile = CesProfile
-                        Dim createResult = templatesCreatDatabase.ShowDialog
+                    Using createDatabaseForm As New FormCreatDatabase
+                        createDatabaseForm.CesProfile = CesProfile
+                        Dim createResult = createDatabaseForm.ShowDialog
                         If createResult = System.Windows.Forms.DialogResult.OK Then
                             CesProfile.TestLogs.Add(New TestLog With {.Status = StatusType.ok, .Text = "Datenbank", .Message = "Die Datenbank wurde erfolgreich erstellt."})
                             CesProfile.Status = StatusType.ok
