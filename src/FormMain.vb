@@ -142,7 +142,7 @@ Public Class FormMain
 
     End Sub
 
-    Private Sub ClosedWindow()
+    Private Sub CloseWindow()
         Me.Close()
     End Sub
 
@@ -176,11 +176,11 @@ Public Class FormMain
     End Sub
 
     Private Sub ms_Beenden_Click(sender As Object, e As EventArgs) Handles ms_Beenden.Click
-        ClosedWindow()
+        CloseWindow()
     End Sub
 
     Private Sub tsb_Schliessen_Click(sender As Object, e As EventArgs) Handles tsb_Close.Click
-        ClosedWindow()
+        CloseWindow()
     End Sub
 
     Private Sub tsb_ProfilDetails_Click(sender As Object, e As EventArgs) Handles tsb_ProfilDetails.Click
